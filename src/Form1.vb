@@ -120,6 +120,7 @@ Public Class Form1
         i = 0
         While i < 4
             S_Add0(i) = "00"
+            S_Add3(i) = ""
             i = i + 1
         End While
         i = 0
@@ -199,7 +200,7 @@ Public Class Form1
                 BinPoint = BinPoint - 1
             Next
             i = i + 1
-            BinPoint = Len(S_Add3(0)) - 1
+            If i < 4 Then BinPoint = Len(S_Add3(i)) - 1
         End While
 
         ' Indexes are printed from 3 down to 0, so the leftmost hex byte becomes the first octet.

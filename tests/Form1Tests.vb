@@ -35,10 +35,13 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub TmgIPTrimsReadsLowerCaseAndPadsShortValues()
+    Public Sub TmgIPTrimsReadsLowerCasePadsShortValuesAndSkipsNonHex()
         Assert.Equal("10.0.10.255", ToIPv4(" -0a000aff-ffff-0000-0000-000000000000 "))
         Assert.Equal("0.0.10.10", ToIPv4("A0A"))
         Assert.Equal("0.0.0.0", ToIPv4(""))
+        ' Non-hex characters are skipped, and each field is read from the hex digits it holds.
+        Assert.Equal("25.2.22.8", ToIPv4("192.168.1.10"))
+        Assert.Equal("0.0.192.168", ToIPv4("IP: C0A8010A"))
     End Sub
 
 End Class
