@@ -232,7 +232,7 @@ Public Class Form1
         End If
     End Function
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonToHex.Click
+    Private Sub ButtonToHex_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonToHex.Click
         WorkString = TextBoxDec.Text
 
         '■文字列の処理
@@ -253,7 +253,7 @@ Public Class Form1
         ToHexTrans()
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonToDec.Click
+    Private Sub ButtonToDec_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonToDec.Click
         WorkString = Trim(TextBoxHex.Text)
         ' Only leading and trailing dashes are removed, so a logged value keeps its inner dashes.
         ' Taking the first eight characters keeps just the address part.
