@@ -80,7 +80,7 @@ Public Class Form1
     ''' <summary>TMG-IP->IPv4変換ロジック</summary>
     Private Sub ToDecTrans()
 
-        Dim	S_Add0(3), S_Add3(3) As String	'整形された8桁の16進数値の文字(列)
+        Dim	S_Add0(3), BinString(3) As String	'整形された8桁の16進数値の文字(列)
         Dim	Add0(3) As Integer				'4つ(0～3)の10進フィールドの数値
         Dim	BinSet(7) As Integer				'x000 0000 xxxx xxxx　ビット設定値（加算する２の幾乗数）
 
@@ -120,7 +120,7 @@ Public Class Form1
         i = 0
         While i < 4
             S_Add0(i) = "00"
-            S_Add3(i) = ""
+            BinString(i) = ""
             i = i + 1
         End While
         i = 0
@@ -149,37 +149,37 @@ Public Class Form1
             For Each MyChar In S_Add0(i)
                 Select Case MyChar
                     Case "0"
-                        S_Add3(i) = S_Add3(i) + Table(0)
+                        BinString(i) = BinString(i) + Table(0)
                     Case "1"
-                        S_Add3(i) = S_Add3(i) + Table(1)
+                        BinString(i) = BinString(i) + Table(1)
                     Case "2"
-                        S_Add3(i) = S_Add3(i) + Table(2)
+                        BinString(i) = BinString(i) + Table(2)
                     Case "3"
-                        S_Add3(i) = S_Add3(i) + Table(3)
+                        BinString(i) = BinString(i) + Table(3)
                     Case "4"
-                        S_Add3(i) = S_Add3(i) + Table(4)
+                        BinString(i) = BinString(i) + Table(4)
                     Case "5"
-                        S_Add3(i) = S_Add3(i) + Table(5)
+                        BinString(i) = BinString(i) + Table(5)
                     Case "6"
-                        S_Add3(i) = S_Add3(i) + Table(6)
+                        BinString(i) = BinString(i) + Table(6)
                     Case "7"
-                        S_Add3(i) = S_Add3(i) + Table(7)
+                        BinString(i) = BinString(i) + Table(7)
                     Case "8"
-                        S_Add3(i) = S_Add3(i) + Table(8)
+                        BinString(i) = BinString(i) + Table(8)
                     Case "9"
-                        S_Add3(i) = S_Add3(i) + Table(9)
+                        BinString(i) = BinString(i) + Table(9)
                     Case "A", "a"
-                        S_Add3(i) = S_Add3(i) + Table(10)
+                        BinString(i) = BinString(i) + Table(10)
                     Case "B", "b"
-                        S_Add3(i) = S_Add3(i) + Table(11)
+                        BinString(i) = BinString(i) + Table(11)
                     Case "C", "c"
-                        S_Add3(i) = S_Add3(i) + Table(12)
+                        BinString(i) = BinString(i) + Table(12)
                     Case "D", "d"
-                        S_Add3(i) = S_Add3(i) + Table(13)
+                        BinString(i) = BinString(i) + Table(13)
                     Case "E", "e"
-                        S_Add3(i) = S_Add3(i) + Table(14)
+                        BinString(i) = BinString(i) + Table(14)
                     Case "F", "f"
-                        S_Add3(i) = S_Add3(i) + Table(15)
+                        BinString(i) = BinString(i) + Table(15)
                 End Select
             Next
 
@@ -189,10 +189,10 @@ Public Class Form1
         i = 0			'ビットパターンを10進数に
         ' Each hex digit adds four bits, so a two-digit field gives eight bits. The first bit then
         ' weighs BinSet(7) = 128.
-        BinPoint = Len(S_Add3(0)) - 1
+        BinPoint = Len(BinString(0)) - 1
         j = 0
         While i < 4
-            For Each MyChar In S_Add3(i)
+            For Each MyChar In BinString(i)
                 Tmp9 = BinPoint.ToString
                 If MyChar = "1" Then
                     Add0(i) = Add0(i) + BinSet(BinPoint)
@@ -200,7 +200,7 @@ Public Class Form1
                 BinPoint = BinPoint - 1
             Next
             i = i + 1
-            If i < 4 Then BinPoint = Len(S_Add3(i)) - 1
+            If i < 4 Then BinPoint = Len(BinString(i)) - 1
         End While
 
         ' Indexes are printed from 3 down to 0, so the leftmost hex byte becomes the first octet.
