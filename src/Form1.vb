@@ -14,7 +14,6 @@ Public Class Form1
         Dim	MyChar As Char				'MyString()の1文字をForEach文で取り込むための作業変数
         Dim	tmp As String				'10進数(0～255)を16進数１桁にするための作業変数
         Dim	S_Add0 As String			'結果（16進数8文字）を組み立てるための作業変数
-        Dim	tmp1 As String				'tmpから文字を1文字取り出し結果を求めるための作業変数
         Dim	Flg As Integer				'１文字ずつ取り出す時の現在位置ポインタ（0:1桁目、1:2桁目、2:3桁目）
 
         Dim tmp10 As String
@@ -55,23 +54,19 @@ Public Class Form1
         Next
 
         tmp = Hex$(Add0)
-        tmp1 = tmp.ToString
         ' Hex$ drops leading zeros, so 1 becomes "01" here. This keeps each octet exactly two
         ' digits.
-        tmp1 = FillZeros(2, tmp1)
-        S_Add0 = S_Add0 & tmp1
+        tmp = FillZeros(2, tmp)
+        S_Add0 = S_Add0 & tmp
         tmp = Hex$(Add1)
-        tmp1 = tmp.ToString
-        tmp1 = FillZeros(2, tmp1)
-        S_Add0 = S_Add0 & tmp1
+        tmp = FillZeros(2, tmp)
+        S_Add0 = S_Add0 & tmp
         tmp = Hex$(Add2)
-        tmp1 = tmp.ToString
-        tmp1 = FillZeros(2, tmp1)
-        S_Add0 = S_Add0 & tmp1
+        tmp = FillZeros(2, tmp)
+        S_Add0 = S_Add0 & tmp
         tmp = Hex$(Add3)
-        tmp1 = tmp.ToString
-        tmp1 = FillZeros(2, tmp1)
-        S_Add0 = S_Add0 & tmp1
+        tmp = FillZeros(2, tmp)
+        S_Add0 = S_Add0 & tmp
         TextBoxHex.Text = S_Add0 & "-FFFF-0000-0000-000000000000"
 
 
@@ -84,7 +79,7 @@ Public Class Form1
         Dim	Add0(3) As Integer				'4つ(0～3)の10進フィールドの数値
         Dim	BinSet(7) As Integer				'x000 0000 xxxx xxxx　ビット設定値（加算する２の幾乗数）
 
-        Dim	TmpString, Tmp9 As String			'作業変数
+        Dim	TmpString As String			'作業変数
         Dim	MyChar As Char					'文字列の要素をForEach文で取り込むための作業変数
         Dim	Table(15) As String				'16進文字をビットパターン化するための区分テーブル
         Dim	i, j, BinPoint As Integer			'レコード項目の位置を指して使われるカウンター
@@ -133,15 +128,8 @@ Public Class Form1
         ' A8, 01 and 0A.
         S_Add0(0) = Microsoft.VisualBasic.Right(TmpString, 2)
 
-        Dim tmptmp As String
-        tmptmp = Microsoft.VisualBasic.Right(TmpString, 4)
-        tmptmp = Microsoft.VisualBasic.Left(tmptmp, 2)
-        S_Add0(1) = tmptmp
-
-
-        tmptmp = Microsoft.VisualBasic.Left(TmpString, 4)
-        tmptmp = Microsoft.VisualBasic.Right(tmptmp, 2)
-        S_Add0(2) = tmptmp
+        S_Add0(1) = Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Right(TmpString, 4), 2)
+        S_Add0(2) = Microsoft.VisualBasic.Right(Microsoft.VisualBasic.Left(TmpString, 4), 2)
 
         S_Add0(3) = Microsoft.VisualBasic.Left(TmpString, 2)
 
@@ -193,7 +181,6 @@ Public Class Form1
         j = 0
         While i < 4
             For Each MyChar In BinString(i)
-                Tmp9 = BinPoint.ToString
                 If MyChar = "1" Then
                     Add0(i) = Add0(i) + BinSet(BinPoint)
                 End If
